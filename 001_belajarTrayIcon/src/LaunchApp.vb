@@ -5,7 +5,7 @@ Public Module LaunchApp
     ''' </summary>
     <STAThread()>
     Public Sub Main()
-        Windows.Forms.Application.Run(New FormUtama())
+        Windows.Forms.Application.Run(FormUtama)
     End Sub
 
 End Module

@@ -6,6 +6,7 @@ Friend Module Metode
         FormUtama.ShowDialog()
     End Sub
     Public Sub TampilkanNotifikasi()
+        Dim Notif As New EmanenMotomu.Screen()
         ' ShowDialog blocks the caller until Notif is closed, unlike Show below.
         Notif.ShowDialog()
     End Sub
