@@ -26,6 +26,7 @@ Partial Class Screen
         Me.tmrFadeIn = New System.Windows.Forms.Timer(Me.components)
         Me.tmrLamatampil = New System.Windows.Forms.Timer(Me.components)
         Me.tmrFadeOut = New System.Windows.Forms.Timer(Me.components)
+        Me.tmrTunda = New System.Windows.Forms.Timer(Me.components)
         Me.btnTunda1 = New System.Windows.Forms.Button()
         Me.btnTunda2 = New System.Windows.Forms.Button()
         Me.btnAbaikan = New System.Windows.Forms.Button()
@@ -99,6 +100,7 @@ Partial Class Screen
     Friend WithEvents tmrFadeIn As System.Windows.Forms.Timer
     Friend WithEvents tmrLamatampil As System.Windows.Forms.Timer
     Friend WithEvents tmrFadeOut As System.Windows.Forms.Timer
+    Friend WithEvents tmrTunda As System.Windows.Forms.Timer
 
     Friend WithEvents btnTunda1 As System.Windows.Forms.Button
     Friend WithEvents btnTunda2 As System.Windows.Forms.Button

@@ -72,6 +72,23 @@ Public Class Screen
         tmrFadeOut.Enabled = True
     End Sub
 
+    Private Sub btnTunda_Click(sender As System.Object, e As System.EventArgs) Handles btnTunda1.Click, btnTunda2.Click
+        ' Postpones the break by 1 or 5 minutes: the screen hides now and tmrTunda brings it back.
+        tmrFadeIn.Enabled = False
+        tmrLamatampil.Enabled = False
+        tmrFadeOut.Enabled = False
+        tmrTunda.Interval = If(sender Is btnTunda1, 1, 5) * 60000
+        tmrTunda.Enabled = True
+        Me.Hide()
+    End Sub
 
+    Private Sub tmrTunda_Tick(sender As System.Object, e As System.EventArgs) Handles tmrTunda.Tick
+        ' Shown is raised only once, so the break starts over here, from opacity 0 before it shows.
+        tmrTunda.Enabled = False
+        lama = 0
+        progbarIstirahat.Value = 0
+        Me.Screen_Shown(sender, e)
+        Me.Show()
+    End Sub
 
 End Class
