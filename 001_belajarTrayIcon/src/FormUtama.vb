@@ -12,7 +12,7 @@ Public Class FormUtama
     End Sub
 
     Private Sub mnuTampilkan_Click(sender As System.Object, e As System.EventArgs) Handles mnuTampilkan.Click
-        TampilDiaolog()
+        TampilDialog()
     End Sub
 
     Private Sub mnuSembunyikan_Click(sender As System.Object, e As System.EventArgs) Handles mnuSembunyikan.Click

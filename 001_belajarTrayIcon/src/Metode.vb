@@ -11,7 +11,7 @@ Friend Module Metode
         Notif.ShowDialog()
     End Sub
 
-    Public Sub TampilDiaolog()
+    Public Sub TampilDialog()
         FormUtama.Show()
     End Sub
 
