@@ -31,7 +31,7 @@ Public Class Screen
 
     End Sub
 
-    Private Sub tmrIstirahat_Tick(sender As System.Object, e As System.EventArgs) Handles tmrLamatampil.Tick
+    Private Sub tmrLamatampil_Tick(sender As System.Object, e As System.EventArgs) Handles tmrLamatampil.Tick
         If lama > My.Settings.LamaIstirahat * 60 Then
             tmrLamatampil.Enabled = False
             tmrFadeOut.Enabled = True
